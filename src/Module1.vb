@@ -143,6 +143,55 @@ Public Declare Function EnumProcessModules Lib "psapi.dll" (ByVal hProcess As In
 
 Public Declare Function GetModuleFileNameExA Lib "psapi.dll" (ByVal hProcess As Integer, ByVal hModule As Integer, ByVal ModuleName As String, ByVal nSize As Integer) As Integer
 
+Public Structure OSVERSIONINFO
+    Dim dwOSVersionInfoSize As Integer
+    Dim dwMajorVersion As Integer
+    Dim dwMinorVersion As Integer
+    Dim dwBuildNumber As Integer
+    Dim dwPlatformId As Integer
+    <VBFixedString(128), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=128)> Public szCSDVersion() As Char
+End Structure
+
+Public Const VER_PLATFORM_WIN32s As Short = 0
+Public Const VER_PLATFORM_WIN32_NT As Short = 2
+
+Public Declare Function GetVersionEx Lib "kernel32" Alias "GetVersionExA" (ByRef lpVersionInformation As OSVERSIONINFO) As Integer
+
+Public Declare Sub GlobalMemoryStatus Lib "kernel32" (ByRef lpBuffer As MEMORYSTATUS)
+
+Public Declare Function GetModuleFileName Lib "kernel32" Alias "GetModuleFileNameA" (ByVal hModule As Integer, ByVal lpFileName As String, ByVal nSize As Integer) As Integer
+
+'Drives
+Public Const DRIVE_FIXED As Short = 3
+Public Const DRIVE_REMOTE As Short = 4
+
+Public Declare Function GetLogicalDriveStrings Lib "kernel32" Alias "GetLogicalDriveStringsA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
+
+Public Declare Function GetDriveType Lib "kernel32" Alias "GetDriveTypeA" (ByVal nDrive As String) As Integer
+
+Public Declare Function GetDiskFreeSpace Lib "kernel32" Alias "GetDiskFreeSpaceA" (ByVal lpRootPathName As String, ByRef lpSectorsPerCluster As Integer, ByRef lpBytesPerSector As Integer, ByRef lpNumberOfFreeClusters As Integer, ByRef lpTotalNumberOfClusters As Integer) As Integer
+
+'Ini file
+Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+
+Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+
+'Screensaver
+Public Const SPI_SETSCREENSAVEACTIVE As Short = 17
+Public Const WM_SYSCOMMAND As Short = &H112S
+Public Const SC_SCREENSAVE As Integer = &HF140
+
+Public Declare Function SystemParametersInfo Lib "user32" Alias "SystemParametersInfoA" (ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As Integer, ByVal fuWinIni As Integer) As Integer
+
+Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+
+'Sound devices
+Public Declare Function waveOutGetNumDevs Lib "winmm" () As Integer
+
+Public Declare Function waveOutGetVolume Lib "winmm" (ByVal uDeviceID As Integer, ByRef lpdwVolume As Integer) As Integer
+
+Public Declare Function waveOutSetVolume Lib "winmm" (ByVal uDeviceID As Integer, ByVal dwVolume As Integer) As Integer
+
 
 Public Structure DiskInformation
     Dim lpSectorsPerCluster As Integer

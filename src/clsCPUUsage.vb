@@ -1,7 +1,5 @@
 Friend Class clsCPUUsage
 
-    Private Const VER_PLATFORM_WIN32_NT As Short = 2
-
     Private mblnIsNT As Boolean
     Private mhStatKey As Integer
 
@@ -16,7 +14,6 @@ Friend Class clsCPUUsage
     Private Declare Function RegQueryValueEx Lib "advapi32.dll" Alias "RegQueryValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal lpReserved As Integer, ByRef lpType As Integer, ByRef lpData As Long, ByRef lpcbData As Integer) As Integer
     Private Declare Function RegOpenKey Lib "advapi32.dll" Alias "RegOpenKeyA" (ByVal hKey As Integer, ByVal lpSubKey As String, ByRef phkResult As Integer) As Integer
     Private Declare Function RegCloseKey Lib "advapi32.dll" (ByVal hKey As Integer) As Integer
-    Private Declare Function GetVersionEx Lib "kernel32" Alias "GetVersionExA" (ByRef lpVersionInformation As OSVERSIONINFO) As Integer
 
     Private Declare Function PdhVbOpenQuery Lib "PDH.DLL" (ByRef QueryHandle As Integer) As Integer 'long
     Private Declare Function PdhCloseQuery Lib "PDH.DLL" (ByVal hQuery As Integer) As Integer 'long
@@ -24,15 +21,6 @@ Friend Class clsCPUUsage
     Private Declare Function PdhRemoveCounter Lib "PDH.DLL" (ByVal CounterHandle As Integer) As Integer
     Private Declare Function PdhCollectQueryData Lib "PDH.DLL" (ByVal QueryHandle As Integer) As Integer 'long
     Private Declare Function PdhVbGetDoubleCounterValue Lib "PDH.DLL" (ByVal CounterHandle As Integer, ByRef CounterStatus As Integer) As Double
-
-    Private Structure OSVERSIONINFO
-        Dim dwOSVersionInfoSize As Integer
-        Dim dwMajorVersion As Integer
-        Dim dwMinorVersion As Integer
-        Dim dwBuildNumber As Integer
-        Dim dwPlatformId As Integer
-        <VBFixedString(128), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=128)> Public szCSDVersion() As Char
-    End Structure
 
     Public ReadOnly Property Usage() As Integer
 
