@@ -560,6 +560,55 @@ Partial Friend Class Form1
         Timer1.Interval = 5000
 
     End Sub
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Dim n1 As Integer
+        Dim memory As MEMORYSTATUS
+        Dim ticks As Long
+        Dim x, rowTop, rowBottom, barWidth As Integer
+        Dim ctl As Button
+        Dim order As New List(Of Button)(New Button() {CMDExit, CMDMove, CMD_NetDrive, CMD_ScrnSave, CMD_ScrnSaveOn, CMD_Moon, CMD_Calendar, CMDRows, CMDVolume})
+
+        ' Drive n is shown on button n - 1, which getDrives made visible.
+        For n1 = 1 To driveA(0, 0)
+            driveA(n1, 2) = Drive_Free((driveA(n1, 1)))
+            CMD_Drives(n1 - 1).Text = driveA(n1, 2)
+        Next
+
+        CMD_CPUUsage.Text = CPU.Usage & "%"
+
+        ' GlobalMemoryStatus needs dwLength set first; the values are shown in MB.
+        memory.dwLength = SizeOf(memory)
+        GlobalMemoryStatus(memory)
+        CMD_I.Text = memory.dwTotalPhys \ 1048576 & "/" & memory.dwAvailPhys \ 1048576 & "/" & memory.dwTotalPageFile \ 1048576 & "/" & memory.dwAvailPageFile \ 1048576 & "M"
+
+        ' The tick count is an unsigned number of milliseconds since the system started.
+        ticks = Environment.TickCount And &HFFFFFFFFL
+        CMD_J.Text = ticks \ 86400000 & "d " & VB6.Format(ticks \ 3600000 Mod 24, "00") & ":" & VB6.Format(ticks \ 60000 Mod 60, "00")
+
+        CMD_Moon.Text = "m:" & MoonPhase(Now)
+
+        ' The visible buttons stand side by side in the designer's order. In two-row mode the
+        ' memory, uptime and CPU buttons start the second row; in one-row mode they follow the drives.
+        For n1 = 0 To CMD_Drives.Count() - 1
+            order.Add(CMD_Drives(n1))
+        Next
+        order.AddRange(New Button() {CMD_I, CMD_J, CMD_CPUUsage})
+        rowTop = -1
+        For Each ctl In order
+            If ctl Is CMD_I And TwoRow Then
+                x = 0
+                rowTop = rowBottom
+            End If
+            If ctl.Visible Then
+                ctl.Location = New Point(x, rowTop)
+                x = x + ctl.Width
+                barWidth = Max(barWidth, x)
+                rowBottom = Max(rowBottom, rowTop + ctl.Height)
+            End If
+        Next
+        ' Sized through Size with the frame added, as Mono sizes a frame without a caption otherwise.
+        Me.Size = New Size(barWidth + Me.Width - Me.ClientSize.Width, rowBottom + Me.Height - Me.ClientSize.Height)
+    End Sub
     ''' <summary>
     ''' Cuts temp at its first null in place, so the caller's string is trimmed too, then returns
     ''' the rest converted to Integer; "-1" followed by nulls gives -1.
