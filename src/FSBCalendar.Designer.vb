@@ -29,6 +29,7 @@ Partial Friend Class FSBCalendar
         Me.CMD_CalClose1 = New System.Windows.Forms.Button
         Me.CMD_Today1 = New System.Windows.Forms.Button
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.LabelTime = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
         'MonthCalendar1
@@ -55,9 +56,22 @@ Partial Friend Class FSBCalendar
         Me.CMD_Today1.Text = "Today"
         Me.CMD_Today1.UseVisualStyleBackColor = True
         '
+        'LabelTime
+        '
+        Me.LabelTime.Location = New System.Drawing.Point(1, 196)
+        Me.LabelTime.Name = "LabelTime"
+        Me.LabelTime.Size = New System.Drawing.Size(178, 17)
+        Me.LabelTime.TabIndex = 3
+        '
+        'Timer2
+        '
+        Me.Timer2.Enabled = True
+        Me.Timer2.Interval = 1000
+        '
         'FSBCalendar
         '
-        Me.ClientSize = New System.Drawing.Size(185, 196)
+        Me.ClientSize = New System.Drawing.Size(185, 216)
+        Me.Controls.Add(Me.LabelTime)
         Me.Controls.Add(Me.CMD_Today1)
         Me.Controls.Add(Me.CMD_CalClose1)
         Me.Controls.Add(Me.MonthCalendar1)
