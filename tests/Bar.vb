@@ -24,6 +24,12 @@ Module Bar
         Return form
     End Function
 
+    Sub CloseForms()
+        For Each open In Application.OpenForms.Cast(Of Form)().ToList()
+            open.Close()
+        Next
+    End Sub
+
     ''' <summary>Raises a mouse event on a control, as a press of that mouse button does.</summary>
     Sub Mouse(ByVal ctl As Control, ByVal what As String, ByVal button As MouseButtons, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0)
         GetType(Control).GetMethod(what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {New MouseEventArgs(button, 1, x, y, 0)})
@@ -46,7 +52,8 @@ Module Bar
                 closeFd(saved)
             End Try
         End Using
-        Return File.ReadAllText(logFile)
+        StandardError = File.ReadAllText(logFile)
+        File.Delete(logFile)
     End Function
 
 End Module

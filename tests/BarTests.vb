@@ -10,9 +10,7 @@ Public Class BarTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each open In Application.OpenForms.Cast(Of Form)().ToList()
-            open.Close()
-        Next
+        CloseForms()
         Directory.Delete(fixedFolder)
         Directory.Delete(remoteFolder)
     End Sub

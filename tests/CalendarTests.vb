@@ -2,9 +2,7 @@ Public Class CalendarTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
-            form.Close()
-        Next
+        CloseForms()
     End Sub
 
     <Fact>
