@@ -50,7 +50,7 @@ Function MoonPhase(ByRef curDate As Date) As Integer
     '           'this assumes code consistent with Now function
     '           'Now function gets the windows system time
 
-    fullMoonDate = "1 5 1996 15:45"  'know full moon time
+    fullMoonDate = #1/5/1996 3:45:00 PM#  'know full moon time
     ' 42524 minutes is about 29.53 days.
     lunarPeriod = 42524  ' period of moon in minutes 
     minutesElapsed = DateDiff(DateInterval.Minute, fullMoonDate, curDate)
@@ -83,13 +83,13 @@ Function MoonPhase(ByRef curDate As Date) As Integer
     str = str & "Next Full in " & dayFull & " days" & CR
     str = str & "on " & DateAdd(DateInterval.Day, dayFull, curDate) & CR
     NextFullMoon = DateAdd(DateInterval.Day, dayFull, curDate)
-    ' The first half of the cycle after full moon counts as waning and gives a negative result.
+    ' The first half of the cycle after full moon counts as waning; full moon gives +100, new -100.
     If phasePercent < 50 Then
         str &= "moon is " & phasePercent2 & " percent full, waning"
-        MoonPhase = Int(phasePercent2 * 10) / 10 * -1
+        MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
     Else
         str &= "moon is " & phasePercent2 & " percent full, waxing"
-        MoonPhase = Int(phasePercent2 * 10) / 10
+        MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
     End If
     Debug.Print(str)
 End Function

@@ -132,6 +132,23 @@ Public Class BarTests
         Assert.Matches("^\d+/\d+/\d+/\d+M$", form.CMD_I.Text)
         Assert.Matches("^\d+d \d\d:\d\d$", form.CMD_J.Text)
         Assert.Matches("^m:-?\d{1,3}$", form.CMD_Moon.Text)
+
+        ' The moon shows +100 at full moon and -100 at new moon; the days to the next full moon
+        ' say where in the 29.53-day cycle today stands.
+        Dim nextFull = FreeSpaceBar2.Module1.NextFullMoon
+        Dim expected = 2 * Math.Abs(100 - 200 * (nextFull - Now).TotalDays / 29.53) - 100
+        Assert.InRange(CInt(Mid(form.CMD_Moon.Text, 3)), expected - 10, expected + 10)
+
+        ' A day-first date format gives the same moon.
+        Dim moon = form.CMD_Moon.Text
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Tick(form.Timer1)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal({moon, nextFull.Date.ToString()}, {form.CMD_Moon.Text, FreeSpaceBar2.Module1.NextFullMoon.Date.ToString()})
     End Sub
 
     <Fact>
