@@ -79,7 +79,7 @@ Partial Friend Class Form1
             ResultDiskFree = GetDiskFreeSpaceEx(sPath, freebytesavailable, totalnumberofbytes, totalnumberoffreebytes)
 
 
-            Drive_Free = Drive_Free & sPath & VB6.Format(totalnumberoffreebytes / 100, "0.0") & "M"
+            Drive_Free = Drive_Free & sPath & VB6.Format(totalnumberoffreebytes / 1024 / 1024, "0.0") & "M"
         End If
 
     End Function
@@ -97,7 +97,7 @@ Partial Friend Class Form1
         rtn = GetLogicalDriveStrings(1024, drives)
         For n1 = 1 To 2
             For i = 1 To 26
-                driveA(n1, i) = ""
+                driveA(i, n1) = ""
             Next
         Next
 
@@ -122,11 +122,11 @@ Partial Friend Class Form1
         driveA(0, 0) = idrive - 1
         ' All buttons are shown first, then those from index count onward are hidden; with three
         ' drives, buttons 0 to 2 stay visible.
-        For n1 = 0 To CMD_Drives.Count()
+        For n1 = 0 To CMD_Drives.Count() - 1
             CMD_Drives(n1).Visible = True
         Next
         If (idrive - 1) < CMD_Drives.Count() Then
-            For n1 = idrive - 1 To CMD_Drives.Count()
+            For n1 = idrive - 1 To CMD_Drives.Count() - 1
                 CMD_Drives(n1).Visible = False
             Next n1
         End If
@@ -568,8 +568,9 @@ Partial Friend Class Form1
         Dim ctl As Button
         Dim order As New List(Of Button)(New Button() {CMDExit, CMDMove, CMD_NetDrive, CMD_ScrnSave, CMD_ScrnSaveOn, CMD_Moon, CMD_Calendar, CMDRows, CMDVolume})
 
-        ' Drive n is shown on button n - 1, which getDrives made visible.
-        For n1 = 1 To driveA(0, 0)
+        ' Drive n is shown on button n - 1, which getDrives made visible; drives past the last
+        ' button are not shown.
+        For n1 = 1 To Min(CInt(driveA(0, 0)), CMD_Drives.Count())
             driveA(n1, 2) = Drive_Free((driveA(n1, 1)))
             CMD_Drives(n1 - 1).Text = driveA(n1, 2)
         Next

@@ -128,7 +128,7 @@ End Function
 Public Declare Function GetFreeResources Lib "RSRC32" Alias "_MyGetFreeSystemResources32@4" _
     (ByVal lWhat As Integer) As Integer
 
-Public Declare Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpRootPathName As String, ByRef lpFreeBytesAvailableToCaller As Decimal, ByRef lpTotalNumberOfBytes As Decimal, ByRef lpTotalNumberOfFreeBytes As Decimal) As Integer
+Public Declare Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpRootPathName As String, ByRef lpFreeBytesAvailableToCaller As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Integer
 
 Public Declare Function CreateToolhelp32Snapshot Lib "kernel32" (ByVal dwFlags As Integer, ByVal th32ProcessID As Integer) As Integer
 

@@ -149,6 +149,12 @@ Public Class BarTests
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
         Assert.Equal({moon, nextFull.Date.ToString()}, {form.CMD_Moon.Text, FreeSpaceBar2.Module1.NextFullMoon.Date.ToString()})
+
+        ' With more drives than buttons, each button shows one drive.
+        form.Close()
+        form = StartBar(String.Join(";", "CDEFGHIJKLMNOPQ".Select(Function(c) c & "=" & fixedFolder)))
+        Tick(form.Timer1)
+        Assert.Equal("P:\", Left(form.CMD_Drives(13).Text, 3))
     End Sub
 
     <Fact>
