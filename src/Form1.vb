@@ -445,9 +445,9 @@ Partial Friend Class Form1
         soundOn = -1
 
         On Error Resume Next
-        ' Minor is padded to two digits and revision to three: version 2.5.7 reads "FreeSpaceBar
+        ' Minor is padded to two digits and build to three: version 2.5.7 reads "FreeSpaceBar
         ' ver 2.05.007".
-        SoftVersion = "FreeSpaceBar ver " & Trim(Str(My.Application.Info.Version.Major)) & "." & VB6.Format(My.Application.Info.Version.Minor, "##00") & "." & VB6.Format(My.Application.Info.Version.Revision, "000")
+        SoftVersion = "FreeSpaceBar ver " & Trim(Str(My.Application.Info.Version.Major)) & "." & VB6.Format(My.Application.Info.Version.Minor, "##00") & "." & VB6.Format(My.Application.Info.Version.Build, "000")
         Dim TestString As String
         Dim Ln, Retval As Integer
         Ln = 60
