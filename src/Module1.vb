@@ -83,14 +83,14 @@ Function MoonPhase(ByRef curDate As Date) As Integer
     str = str & "Next Full in " & dayFull & " days" & CR
     str = str & "on " & DateAdd(DateInterval.Day, dayFull, curDate) & CR
     NextFullMoon = DateAdd(DateInterval.Day, dayFull, curDate)
-    ' The first half of the cycle after full moon counts as waning; full moon gives +100, new -100.
+    ' The first half of the cycle after full moon counts as waning.
     If phasePercent < 50 Then
         str &= "moon is " & phasePercent2 & " percent full, waning"
-        MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
     Else
         str &= "moon is " & phasePercent2 & " percent full, waxing"
-        MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
     End If
+    ' Full moon gives +100, new moon -100.
+    MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
     Debug.Print(str)
 End Function
 
