@@ -56,9 +56,9 @@ Friend Class clsCPUUsage
         osinfo.dwOSVersionInfoSize = Len(osinfo)
         GetVersionEx(osinfo)
 
-        ' A platform id of 0 also takes the PDH path. It is also what remains if GetVersionEx
+        ' Win32s, platform id 0, also takes the PDH path. It is also what remains if GetVersionEx
         ' fails without filling the structure.
-        mIsNT = (osinfo.dwPlatformId = VER_PLATFORM_WIN32_NT Or osinfo.dwPlatformId = 0)
+        mIsNT = (osinfo.dwPlatformId = VER_PLATFORM_WIN32_NT Or osinfo.dwPlatformId = VER_PLATFORM_WIN32s)
 
     End Function
 
