@@ -343,17 +343,17 @@ Partial Friend Class Form1
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
         Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
         Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-        Dim out, sec As String
+        Dim key, sec As String
 
         sec = "Position"
-        out = "Top"
+        key = "Top"
 
         ' Position is stored in twips and read back with the matching twips-to-pixels call, so
         ' both sides must keep the same unit; at 15 twips per pixel, a Top of 100 pixels is stored
         ' as 1500.
-        result = WritePrivateProfileString(sec, out, VB6.PixelsToTwipsY(Me.Top), iniFileName)
-        out = "Left"
-        result = WritePrivateProfileString(sec, out, VB6.PixelsToTwipsX(Me.Left), iniFileName)
+        result = WritePrivateProfileString(sec, key, VB6.PixelsToTwipsY(Me.Top), iniFileName)
+        key = "Left"
+        result = WritePrivateProfileString(sec, key, VB6.PixelsToTwipsX(Me.Left), iniFileName)
 
 
     End Sub
@@ -479,15 +479,15 @@ Partial Friend Class Form1
         iniFileName = dirFreeBar & "FreeSpaceBar.ini"
 
         Dim strsectionbuf As String
-        Dim out, sec As String
+        Dim key, sec As String
 
         Ln = 80
 
         strsectionbuf = New String(Chr(0), Ln)
         sec = "Position"
-        out = "Top"
+        key = "Top"
 
-        result = GetPrivateProfileString(sec, out, "", strsectionbuf, Ln, iniFileName)
+        result = GetPrivateProfileString(sec, key, "", strsectionbuf, Ln, iniFileName)
 
         ' A missing key copies the empty default and returns 0, so the form keeps its designer
         ' position.
@@ -498,12 +498,10 @@ Partial Friend Class Form1
 
 
         strsectionbuf = New String(Chr(0), Ln)
-        ' The two names are swapped compared with the Top read, but the call still passes section
-        ' "Position" and key "Left", matching what the mouse-up handler writes.
-        out = "Position"
-        sec = "Left"
+        sec = "Position"
+        key = "Left"
 
-        result = GetPrivateProfileString(out, sec, "", strsectionbuf, Ln, iniFileName)
+        result = GetPrivateProfileString(sec, key, "", strsectionbuf, Ln, iniFileName)
 
         If result > 0 Then
             'something has been found
@@ -511,10 +509,10 @@ Partial Friend Class Form1
         End If
 
         strsectionbuf = New String(Chr(0), Ln)
-        out = "Drives"
-        sec = "NoNetDrives"
+        sec = "Drives"
+        key = "NoNetDrives"
 
-        result = GetPrivateProfileString(out, sec, "", strsectionbuf, Ln, iniFileName)
+        result = GetPrivateProfileString(sec, key, "", strsectionbuf, Ln, iniFileName)
 
         If result > 0 Then
             'something has been found
