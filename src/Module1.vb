@@ -59,10 +59,8 @@ Function MoonPhase(ByRef curDate As Date) As Integer
     ' Percent of the current cycle since the reference full moon, from 0 to 100. Int floors, so
     ' dates before the reference still give a positive fraction. For example, 63786 minutes
     ' elapsed is 1.5 cycles, giving 50.
-    phasePercent = CSng((minutesElapsed / lunarPeriod - Int(minutesElapsed / lunarPeriod)) * 100)
-    ' Int rounds down
+    phasePercent = (minutesElapsed / lunarPeriod - Int(minutesElapsed / lunarPeriod)) * 100
     phasePercent2 = phasePercent ' Store it for later.
-    phasePercent2 = Int(phasePercent2 * 100) / 100
     ' Folds the cycle into distance from the half-way point: 0 or 100 give 100, 50 gives 0, and 25
     ' gives 50.
     If phasePercent2 > 50 Then
@@ -72,7 +70,7 @@ Function MoonPhase(ByRef curDate As Date) As Integer
     End If
     ' Minutes left in the cycle, converted to days and stored as a whole number. At 50 percent,
     ' 21262 minutes is about 14.77 days, stored as 15.
-    dayFull = (lunarPeriod - CSng(Int(lunarPeriod * (phasePercent / 100)))) / 1440 * 10 / 10
+    dayFull = (lunarPeriod - Int(lunarPeriod * (phasePercent / 100))) / 1440
     '  Tell the end user...
     str = CR & "fullmoondate= " & fullMoonDate & CR
     str = str & "lunarperiod= " & lunarPeriod & CR
@@ -90,7 +88,7 @@ Function MoonPhase(ByRef curDate As Date) As Integer
         str &= "moon is " & phasePercent2 & " percent full, waxing"
     End If
     ' Full moon gives +100, new moon -100.
-    MoonPhase = Int(phasePercent2 * 10) / 10 * 2 - 100
+    MoonPhase = phasePercent2 * 2 - 100
     Debug.Print(str)
 End Function
 
