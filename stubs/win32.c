@@ -296,17 +296,18 @@ int PdhCollectQueryData(int query)
     FILE *f = fopen("/proc/stat", "r");
     if (!f) return PDH_CSTATUS_NO_OBJECT;
     while (fgets(line, sizeof line, f)) {
-        unsigned long long v[8] = {0}, total = 0;
+        unsigned long long v[8] = {0}, total = 0, busy;
         int cpu, i;
         if (sscanf(line, "cpu%d %llu %llu %llu %llu %llu %llu %llu %llu", &cpu,
                    &v[0], &v[1], &v[2], &v[3], &v[4], &v[5], &v[6], &v[7]) < 5) continue;
         for (i = 0; i < 8; i++) total += v[i];
+        busy = total - v[3] - v[4]; /* all but idle and iowait */
         for (i = 0; i < MAX_COUNTERS; i++)
             if (counters[i].query == query && counters[i].cpu == cpu) {
-                /* Busy is all but idle and iowait; the first sample fills both slots. */
-                counters[i].busy[0] = counters[i].total[1] ? counters[i].busy[1] : total - v[3] - v[4];
+                /* The first sample fills both slots. */
+                counters[i].busy[0] = counters[i].total[1] ? counters[i].busy[1] : busy;
                 counters[i].total[0] = counters[i].total[1] ? counters[i].total[1] : total;
-                counters[i].busy[1] = total - v[3] - v[4];
+                counters[i].busy[1] = busy;
                 counters[i].total[1] = total;
             }
     }
